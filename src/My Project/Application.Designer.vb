@@ -1,0 +1,20 @@
+Namespace My
+
+    ''' <summary>
+    ''' The start: the application framework opens frmplates as the main window, and the program
+    ''' ends when it closes.
+    ''' </summary>
+    Partial Friend Class MyApplication
+
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.Plates.frmplates
+        End Sub
+    End Class
+End Namespace
