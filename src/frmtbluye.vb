@@ -323,12 +323,12 @@ Public Class frmtbluye
                     txt_int_uye_id.Text = dr.Item("uye_id").ToString
                     txt_nva_ad.Text = dr.Item("ad").ToString
                     txt_nva_soyad.Text = dr.Item("soyad").ToString
-                    msk_dat_dogumtarihi.Text = dr.Item("dogumtarihi").ToString
+                    msk_dat_dogumtarihi.Text = String.Format("{0:dd.MM.yyyy}", dr.Item("dogumtarihi"))
                     txt_nva_meslek.Text = dr.Item("meslek").ToString
                     txt_nva_telefon.Text = dr.Item("telefon").ToString
                     txt_nva_email.Text = dr.Item("email").ToString
-                    msk_dat_kayittarihi.Text = dr.Item("kayittarihi").ToString
-                    msk_dat_odemetarihi.Text = dr.Item("odemetarihi").ToString
+                    msk_dat_kayittarihi.Text = String.Format("{0:dd.MM.yyyy}", dr.Item("kayittarihi"))
+                    msk_dat_odemetarihi.Text = String.Format("{0:dd.MM.yyyy}", dr.Item("odemetarihi"))
                     txt_mny_kursucret.Text = dr.Item("kursucret").ToString
                     txt_nva_adres.Text = dr.Item("adres").ToString
 

@@ -46,30 +46,69 @@ Module Ui
         failure?.Throw()
     End Sub
 
-    ''' <summary>Does what click does; answers the message box it shows and returns its text.</summary>
-    Function MessageOf(click As Action) As String
-        Dim text = ""
+    ''' <summary>The program's default form instances.</summary>
+    Function Forms() As Global.Plates.My.MyProject.MyForms
+        Return Global.Plates.My.MyProject.Forms
+    End Function
+
+    ''' <summary>Does what click does; the modal window it opens goes to answer, then is closed.</summary>
+    Sub WithDialog(click As Action, answer As Action(Of Form))
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                                   If box Is Nothing Then Return
-                                   text = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                                   box.Close()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
+                                   If dialog Is Nothing Then Return
+                                   timer.Stop()
+                                   answer(dialog)
+                                   dialog.Close()
                                End Sub
         timer.Start()
         click()
         timer.Dispose()
+    End Sub
+
+    ''' <summary>Does what click does and returns the text of the message box it shows, or "".</summary>
+    Function MessageOf(click As Action) As String
+        Dim text = ""
+        WithDialog(click, Sub(box) text = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
         Return text
     End Function
+
+    ''' <summary>Raises a control's protected On... event method, as the user's action does.</summary>
+    Sub Raise(control As Control, method As String, args As EventArgs)
+        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {args})
+    End Sub
 
     ''' <summary>Ticks or unticks a grid's check box as a click on it does.</summary>
     Sub Tick(grid As DataGridView, row As Integer, column As String, value As Boolean)
         grid.Rows(row).Cells(column).Value = value
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(column).Index, row)})
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(grid.Columns(column).Index, row))
     End Sub
 
     Function Table(sql As String) As DataTable
         Return vtb.oku_tabloya(sql)
+    End Function
+    ''' <summary>Runs SQL whose values @p0, @p1, ... are the values given, in order.</summary>
+    Sub Exec(sql As String, ParamArray values As Object())
+        Using cmd As New SqlClient.SqlCommand(sql, vtb.bag)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cmd.Connection.Open()
+            cmd.ExecuteNonQuery()
+            cmd.Connection.Close()
+        End Using
+    End Sub
+
+    ''' <summary>Adds a member with every field the screen needs, and returns its uye_id.</summary>
+    Function Member(ad As String, soyad As String, Optional ucret As Decimal = 1500) As Integer
+        Exec("set dateformat dmy insert into tbl_uye(ad,soyad,dogumtarihi,telefon,kayittarihi,odemetarihi,kursucret) values(@p0,@p1,@p2,@p3,@p2,@p2,@p4)",
+             ad, soyad, "05.03.1990", "5551234", ucret)
+        Return CInt(Table("select max(uye_id) as id from tbl_uye").Rows(0)("id"))
+    End Function
+
+    ''' <summary>The grid's rows, as "ad soyad", sorted.</summary>
+    Function Names(grid As DataGridView) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
+            Select(Function(r) CStr(r.Cells("ad").Value & " " & r.Cells("soyad").Value)).OrderBy(Function(n) n).ToArray()
     End Function
 End Module
