@@ -11,10 +11,9 @@ Public Class frmlstuyetakipliste
     Dim filtre As String = ""
 
     Private Sub frmlstuyetakipliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Only the day of month is compared, so rows with today's day number from any month or
-        ' year are listed. "set dateformat dmy" makes the server read date literals as
-        ' day/month/year.
-        sql = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where day(gelistarihi) = " & Now.Day.ToString & " order by uyetakip_id desc"
+        ' Today's rows: year, month and day are compared. "set dateformat dmy" makes the server
+        ' read date literals as day/month/year.
+        sql = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where year(gelistarihi) = " & Now.Year.ToString & " and month(gelistarihi) = " & Now.Month.ToString & " and day(gelistarihi) = " & Now.Day.ToString & " order by uyetakip_id desc"
         dt = vtb.oku_tabloya(sql)
         dgv_tbl_uye.DataSource = dt
     End Sub
@@ -161,8 +160,8 @@ Public Class frmlstuyetakipliste
             com.Connection.Close()
 
 
-            ' Reloads the same today's-day view as Load, so any active filters are dropped.
-            sql = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where day(gelistarihi) = " & Now.Day.ToString & " order by uyetakip_id desc"
+            ' Reloads today's rows as Load does, so any active filters are dropped.
+            sql = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where year(gelistarihi) = " & Now.Year.ToString & " and month(gelistarihi) = " & Now.Month.ToString & " and day(gelistarihi) = " & Now.Day.ToString & " order by uyetakip_id desc"
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
 
