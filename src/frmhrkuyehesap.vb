@@ -36,7 +36,7 @@ Public Class frmhrkuyehesap
         Dim bugun As Date = Date.Today
         Dim buay As Integer = bugun.Year
         Dim buaay As Integer = bugun.Month
-        Dim kursucreti As Integer = CInt(dgv_tbl_uye.Rows(e.RowIndex).Cells("kursucret").Value)
+        Dim kursucreti As Decimal = CDec(dgv_tbl_uye.Rows(e.RowIndex).Cells("kursucret").Value)
 
         Using baglanti As SqlConnection = vtb.bag()
             ' Eğer kayıt varsa güncelle
@@ -65,7 +65,7 @@ Public Class frmhrkuyehesap
                         ' The record is stamped with today's date, and the YEAR/MONTH match above
                         ' finds it again for the rest of the month.
                         ekle.Parameters.Add("@odemetarih", SqlDbType.Date).Value = bugun
-                        ekle.Parameters.Add("@kursucret", SqlDbType.Int).Value = kursucreti
+                        ekle.Parameters.Add("@kursucret", SqlDbType.Decimal).Value = kursucreti
                         ekle.Parameters.Add("@durum", SqlDbType.Int).Value = durum
                         ekle.ExecuteNonQuery()
                     End Using
@@ -92,7 +92,7 @@ Public Class frmhrkuyehesap
             trCulture.NumberFormat.CurrencyPositivePattern = 3 ' Rakam → Sembol
 
             'En son istenilen kolonu ayar yapmamızı sağlar
-            With dgv_tbl_uye.Columns("kursucret")
+            With dgv_tbl_uye.Columns("Kursucret")
                 .ValueType = GetType(Decimal)
                 .DefaultCellStyle.Format = "C2"
                 .DefaultCellStyle.FormatProvider = trCulture

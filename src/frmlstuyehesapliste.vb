@@ -80,7 +80,7 @@ Public Class frmlstuyehesapliste
 
         ' "where 1=1" lets every optional clause above start with "and", including when none were
         ' added.
-        Dim sqlt As String = "select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap where 1=1  " & sql & " order by uyehesap_id desc"
+        Dim sqlt As String = "set dateformat dmy select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap where 1=1  " & sql & " order by uyehesap_id desc"
 
         dt = vtb.oku_tabloya(sqlt)
         dgv_tbl_uye.DataSource = dt
@@ -256,8 +256,7 @@ Public Class frmlstuyehesapliste
                 sql = " and odemetarih>='" & msk_dat_odemetarih1.Text & "' and odemetarih<='" & msk_dat_odemetarih2.Text & "'"
             End If
             ' SET DATEFORMAT dmy makes SQL Server read the text dates day first, so 03.04.2025 is
-            ' 3 April. The queries in btnara_Click send the same kind of literals without this
-            ' prefix.
+            ' 3 April. btnara_Click sends the same kind of literals with the same prefix.
             sql = "set dateformat dmy select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap where 1=1 " & sql & " order by uyehesap_id desc"
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
