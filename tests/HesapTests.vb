@@ -39,7 +39,7 @@ Public Class HesapTests
                    Dim ali = Ui.Member("Ali", "Yılmaz", 1500)
                    Dim ayse = Ui.Member("Ayşe", "Işık", 1250.5D)
                    Dim f = Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
-                   Assert.Equal("1.500,00 ₺", f.dgv_tbl_uye.Rows(0).Cells("kursucret").FormattedValue)
+                   Assert.Equal("1.500,00 ₺", f.dgv_tbl_uye.Rows(Ui.RowOf(f.dgv_tbl_uye, "Ali")).Cells("kursucret").FormattedValue)
                    f.Close()
                    Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
                    Assert.Equal({ali & ":1500,00:0", ayse & ":1250,50:0"}, ThisMonth())
@@ -203,7 +203,7 @@ Public Class HesapTests
                    Dim ayse = Ui.Member("Ayşe", "Işık")
                    Ui.Member("Veli", "Kaya")
                    Dim f = Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
-                   Ui.Tick(f.dgv_tbl_uye, 0, "odemedurum", True)
+                   Ui.Tick(f.dgv_tbl_uye, Ui.RowOf(f.dgv_tbl_uye, "Ali"), "odemedurum", True)
                    Row(ali, "05.03.2025", 1500, 1)
 
                    Dim r = Open(Of rpaylikhesap)(Menu.AylıkÖdemeRaporuToolStripMenuItem)
@@ -229,8 +229,8 @@ Public Class HesapTests
                    Ui.Member("Ayşe", "Işık", 1250.5D)
                    Ui.Member("Veli", "Kaya", 900)
                    Dim f = Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
-                   Ui.Tick(f.dgv_tbl_uye, 0, "odemedurum", True)
-                   Ui.Tick(f.dgv_tbl_uye, 1, "odemedurum", True)
+                   Ui.Tick(f.dgv_tbl_uye, Ui.RowOf(f.dgv_tbl_uye, "Ali"), "odemedurum", True)
+                   Ui.Tick(f.dgv_tbl_uye, Ui.RowOf(f.dgv_tbl_uye, "Ayşe"), "odemedurum", True)
                    Row(Ui.Member("Can", "Ak"), "05.03.2025", 700, 1)
 
                    Dim r = Open(Of rpayliktoplam)(Menu.ToplamAylıkÖdemeRaporuToolStripMenuItem)

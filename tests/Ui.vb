@@ -84,6 +84,11 @@ Module Ui
         Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(grid.Columns(column).Index, row))
     End Sub
 
+    ''' <summary>The index of the grid's row whose ad is the one given.</summary>
+    Function RowOf(grid As DataGridView, ad As String) As Integer
+        Return grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ad").Value) = ad).Index
+    End Function
+
     Function Table(sql As String) As DataTable
         Return vtb.oku_tabloya(sql)
     End Function
