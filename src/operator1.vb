@@ -23,14 +23,14 @@ Public Class operator1
         Dim kmt As New SqlCommand
         Dim sql As String = "select * from " & pnl.Name.Substring(4) & " where 1=1"
         For Each cnt As Control In pnl.Controls
-            Dim parca As String() = cnt.Name.Split("_"c)
-            If Not TypeOf cnt Is TextBoxBase OrElse parca.Length < 3 Then Continue For
-            Dim kolon As String = cnt.Name.Substring(parca(0).Length + parca(1).Length + 2)
+            If Not TypeOf cnt Is TextBoxBase Then Continue For
             If TypeOf cnt Is MaskedTextBox Then
                 If CType(cnt, MaskedTextBox).MaskedTextProvider.AssignedEditPositionCount = 0 Then Continue For
             ElseIf cnt.Text = "" Then
                 Continue For
             End If
+            Dim parca As String() = cnt.Name.Split({"_"c}, 3)
+            Dim kolon As String = parca(2)
 
             Select Case parca(1)
                 Case "dat"

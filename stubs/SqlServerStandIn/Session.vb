@@ -93,11 +93,8 @@ Class Session
                 w.U32(0)
                 w.U16(1) ' nullable
                 Select Case kinds(i)
-                    Case TypeCode.Int16 : w.Bytes(&H26, 2)
                     Case TypeCode.Int32 : w.Bytes(&H26, 4)
-                    Case TypeCode.Int64 : w.Bytes(&H26, 8)
                     Case TypeCode.Boolean : w.Bytes(&H68, 1)
-                    Case TypeCode.Double, TypeCode.Single : w.Bytes(&H6D, 8)
                     Case TypeCode.DateTime : w.Bytes(&H28)
                     Case TypeCode.Decimal
                         ' One scale for the column: the largest among its values.
@@ -121,11 +118,8 @@ Class Session
                         Continue For
                     End If
                     Select Case kinds(i)
-                        Case TypeCode.Int16 : w.Bytes(2) : w.Raw(BitConverter.GetBytes(CShort(v)))
                         Case TypeCode.Int32 : w.Bytes(4) : w.Raw(BitConverter.GetBytes(CInt(v)))
-                        Case TypeCode.Int64 : w.Bytes(8) : w.Raw(BitConverter.GetBytes(CLng(v)))
                         Case TypeCode.Boolean : w.Bytes(1, If(CBool(v), 1, 0))
-                        Case TypeCode.Double, TypeCode.Single : w.Bytes(8) : w.Raw(BitConverter.GetBytes(CDbl(v)))
                         Case TypeCode.DateTime
                             Dim days = CType(v, DateOnly).DayNumber
                             w.Bytes(3, CByte(days And &HFF), CByte((days >> 8) And &HFF), CByte(days >> 16))
