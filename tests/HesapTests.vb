@@ -8,16 +8,6 @@ Public Class HesapTests
     Shared ReadOnly Aylar As String() = {"Ocak", "Subat", "Mart", "Nisan", "Mayis", "Haziran", "Temmuz", "Agustos", "Eylul", "Ekim", "Kasim", "Aralik"}
     Shared ReadOnly BuAy As String = Aylar(Date.Today.Month - 1)
 
-    Shared Function Open(Of T As Form)(item As ToolStripMenuItem) As T
-        Ui.Forms.frmplates.Show()
-        item.PerformClick()
-        Return Application.OpenForms.OfType(Of T).Single()
-    End Function
-
-    Shared Function Menu() As frmplates
-        Return Ui.Forms.frmplates
-    End Function
-
     ''' <summary>This month's rows of hrk_uyehesap, as "uye_id:kursucret:odemedurum", sorted.</summary>
     Shared Function ThisMonth() As String()
         Return Ui.Table("select * from hrk_uyehesap").Rows.Cast(Of DataRow).
@@ -38,10 +28,10 @@ Public Class HesapTests
         Ui.Run(Sub()
                    Dim ali = Ui.Member("Ali", "Yılmaz", 1500)
                    Dim ayse = Ui.Member("Ayşe", "Işık", 1250.5D)
-                   Dim f = Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmhrkuyehesap)(Ui.Menu.ÜyeHesapToolStripMenuItem)
                    Assert.Equal("1.500,00 ₺", f.dgv_tbl_uye.Rows(Ui.RowOf(f.dgv_tbl_uye, "Ali")).Cells("kursucret").FormattedValue)
                    f.Close()
-                   Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
+                   Ui.Open(Of frmhrkuyehesap)(Ui.Menu.ÜyeHesapToolStripMenuItem)
                    Assert.Equal({ali & ":1500,00:0", ayse & ":1250,50:0"}, ThisMonth())
                End Sub)
     End Sub
@@ -50,7 +40,7 @@ Public Class HesapTests
     Sub TickingMarksThisMonthPaidUntickingUnpaidAndAMissingRowIsAdded()
         Ui.Run(Sub()
                    Dim ayse = Ui.Member("Ayşe", "Işık", 1250.5D)
-                   Dim f = Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmhrkuyehesap)(Ui.Menu.ÜyeHesapToolStripMenuItem)
                    Ui.Tick(f.dgv_tbl_uye, 0, "odemedurum", True)
                    Assert.Equal({ayse & ":1250,50:1"}, ThisMonth())
                    Ui.Tick(f.dgv_tbl_uye, 0, "odemedurum", False)
@@ -67,7 +57,7 @@ Public Class HesapTests
         Ui.Run(Sub()
                    Ui.Member("Ali", "Yılmaz")
                    Ui.Member("Veli", "Ali")
-                   Dim f = Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmhrkuyehesap)(Ui.Menu.ÜyeHesapToolStripMenuItem)
                    f.txtara.Text = "ali"
                    Assert.Equal({"Ali Yılmaz"}, Ui.Names(f.dgv_tbl_uye))
                    f.btnfisliste.PerformClick()
@@ -84,7 +74,7 @@ Public Class HesapTests
                    Row(ali, Date.Today.AddMonths(-1).ToString("dd.MM.yyyy"), 1500, 1)
                    Row(ali, Date.Today.ToString("dd.MM.yyyy"), 1500, 1)
                    Row(ayse, Date.Today.ToString("dd.MM.yyyy"), 1250.5D, 0)
-                   Dim grid = Open(Of frmlstuyehesapliste)(Menu.ÜyeHesapListeToolStripMenuItem).dgv_tbl_uye
+                   Dim grid = Ui.Open(Of frmlstuyehesapliste)(Ui.Menu.ÜyeHesapListeToolStripMenuItem).dgv_tbl_uye
                    Assert.Equal({ayse, ali}, grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("uye_id").Value)))
                    Assert.Equal("1.250,50 ₺", grid.Rows(0).Cells("kursucret").FormattedValue)
                End Sub)
@@ -99,7 +89,7 @@ Public Class HesapTests
                    Row(ayse, "25.03.2025", 1500, 0)
                    Row(ali, "14.04.2025", 1500, 0)
                    Row(ali, "14.04.2024", 1500, 1)
-                   Dim f = Open(Of frmlstuyehesapliste)(Menu.ÜyeHesapListeToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmlstuyehesapliste)(Ui.Menu.ÜyeHesapListeToolStripMenuItem)
                    Dim ara = Function(ad As String, tarih1 As String, tarih2 As String, odendi As Boolean, odenmedi As Boolean, yil As String, ay As Integer) As String()
                                  f.btntemizle.PerformClick()
                                  f.txt_nva_soyad.Text = ad
@@ -131,7 +121,7 @@ Public Class HesapTests
                    Row(ali, "05.03.2025", 1500, 1)
                    Row(ali, "14.04.2025", 1500, 0)
                    Row(ali, "14.04.2024", 1500, 1)
-                   Dim f = Open(Of frmlstuyehesapliste)(Menu.ÜyeHesapListeToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmlstuyehesapliste)(Ui.Menu.ÜyeHesapListeToolStripMenuItem)
                    f.cmbyil.Text = "2025"
                    f.cmbay.SelectedIndex = 3
                    Assert.Equal({"14.04.25"}, Dates(f.dgv_tbl_uye))
@@ -145,7 +135,7 @@ Public Class HesapTests
                    Dim ayse = Ui.Member("Ayşe", "Işık")
                    Row(ali, "05.03.2025", 1500, 1)
                    Row(ayse, "25.03.2025", 1500, 0)
-                   Dim f = Open(Of frmlstuyehesapliste)(Menu.ÜyeHesapListeToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmlstuyehesapliste)(Ui.Menu.ÜyeHesapListeToolStripMenuItem)
                    f.txt_nva_soyad.Text = "ay"
                    Assert.Equal({"Ayşe Işık"}, Ui.Names(f.dgv_tbl_uye))
                    f.msk_dat_odemetarih1.Text = "05.03.2025"
@@ -158,7 +148,7 @@ Public Class HesapTests
     <Fact>
     Sub TheDateButtonsFillTheDateFieldsAndTemizleEmptiesTheFilters()
         Ui.Run(Sub()
-                   Dim f = Open(Of frmlstuyehesapliste)(Menu.ÜyeHesapListeToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmlstuyehesapliste)(Ui.Menu.ÜyeHesapListeToolStripMenuItem)
                    Ui.WithDialog(Sub() f.btnkasatarihsec.PerformClick(), Sub(d) CType(d, frmtarihsaat).dtp_dat_tarih.Value = New Date(2025, 3, 5))
                    Ui.WithDialog(Sub() f.btnsontarihsec.PerformClick(), Sub(d) CType(d, frmtarihsaat).dtp_dat_tarih.Value = New Date(2025, 3, 25))
                    Assert.Equal("05.03.2025", f.msk_dat_odemetarih1.Text)
@@ -181,7 +171,7 @@ Public Class HesapTests
                    Row(ali, Date.Today.ToString("dd.MM.yyyy"), 1500, 1)
                    Row(ayse, Date.Today.ToString("dd.MM.yyyy"), 1500, 0)
                    Row(ayse, "25.03.2025", 1500, 0)
-                   Dim f = Open(Of frmlstuyehesapliste)(Menu.ÜyeHesapListeToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmlstuyehesapliste)(Ui.Menu.ÜyeHesapListeToolStripMenuItem)
                    f.dgv_tbl_uye.CurrentCell = f.dgv_tbl_uye.Rows(1).Cells("ad")
                    f.btnsil.PerformClick()
                    Assert.Equal({"Ayşe Işık"}, Ui.Names(f.dgv_tbl_uye))
@@ -202,11 +192,11 @@ Public Class HesapTests
                    Dim ali = Ui.Member("Ali", "Yılmaz")
                    Dim ayse = Ui.Member("Ayşe", "Işık")
                    Ui.Member("Veli", "Kaya")
-                   Dim f = Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmhrkuyehesap)(Ui.Menu.ÜyeHesapToolStripMenuItem)
                    Ui.Tick(f.dgv_tbl_uye, Ui.RowOf(f.dgv_tbl_uye, "Ali"), "odemedurum", True)
                    Row(ali, "05.03.2025", 1500, 1)
 
-                   Dim r = Open(Of rpaylikhesap)(Menu.AylıkÖdemeRaporuToolStripMenuItem)
+                   Dim r = Ui.Open(Of rpaylikhesap)(Ui.Menu.AylıkÖdemeRaporuToolStripMenuItem)
                    Assert.Equal({"Ali Yılmaz", "Ayşe Işık", "Veli Kaya"}, Ui.Names(r.dgv_tbl_uye))
                    Assert.Equal({"ÖDENDİ", "ÖDENMEDİ", "ÖDENMEDİ"}, r.dgv_tbl_uye.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(x) CStr(x.Cells(BuAy).Value)))
                    Assert.Equal(Color.LightGreen, Colour(r.dgv_tbl_uye, 0, BuAy))
@@ -228,12 +218,12 @@ Public Class HesapTests
                    Ui.Member("Ali", "Yılmaz", 1500)
                    Ui.Member("Ayşe", "Işık", 1250.5D)
                    Ui.Member("Veli", "Kaya", 900)
-                   Dim f = Open(Of frmhrkuyehesap)(Menu.ÜyeHesapToolStripMenuItem)
+                   Dim f = Ui.Open(Of frmhrkuyehesap)(Ui.Menu.ÜyeHesapToolStripMenuItem)
                    Ui.Tick(f.dgv_tbl_uye, Ui.RowOf(f.dgv_tbl_uye, "Ali"), "odemedurum", True)
                    Ui.Tick(f.dgv_tbl_uye, Ui.RowOf(f.dgv_tbl_uye, "Ayşe"), "odemedurum", True)
                    Row(Ui.Member("Can", "Ak"), "05.03.2025", 700, 1)
 
-                   Dim r = Open(Of rpayliktoplam)(Menu.ToplamAylıkÖdemeRaporuToolStripMenuItem)
+                   Dim r = Ui.Open(Of rpayliktoplam)(Ui.Menu.ToplamAylıkÖdemeRaporuToolStripMenuItem)
                    Assert.Equal("2.750,50 ₺", r.dgv_tbl_uye.Rows(0).Cells(BuAy).FormattedValue)
                    Assert.Equal("2.750,50 ₺", r.lbltoplamodenen.Text)
                    r.cmbyil.SelectedItem = "2025"

@@ -4,15 +4,11 @@ Imports Plates
 Public Class TakipTests
 
     Shared Function OpenTakip() As frmhrkuyetakip
-        Ui.Forms.frmplates.Show()
-        Ui.Forms.frmplates.ÜyeTakipToolStripMenuItem.PerformClick()
-        Return Ui.Forms.frmhrkuyetakip
+        Return Ui.Open(Of frmhrkuyetakip)(Ui.Menu.ÜyeTakipToolStripMenuItem)
     End Function
 
     Shared Function OpenListe() As frmlstuyetakipliste
-        Ui.Forms.frmplates.Show()
-        Ui.Forms.frmplates.ÜyeTakipListeToolStripMenuItem.PerformClick()
-        Return Ui.Forms.frmlstuyetakipliste
+        Return Ui.Open(Of frmlstuyetakipliste)(Ui.Menu.ÜyeTakipListeToolStripMenuItem)
     End Function
 
     ''' <summary>Today's rows of hrk_uyetakip, as "uye_id:yoklamadurum", sorted.</summary>

@@ -51,6 +51,18 @@ Module Ui
         Return Global.Plates.My.MyProject.Forms
     End Function
 
+    ''' <summary>Shows the main window, clicks its menu item and returns the form that opens.</summary>
+    Function Open(Of T As Form)(item As ToolStripMenuItem) As T
+        Menu.Show()
+        item.PerformClick()
+        Return Application.OpenForms.OfType(Of T).Single()
+    End Function
+
+    ''' <summary>The main window, frmplates.</summary>
+    Function Menu() As Global.Plates.frmplates
+        Return Forms.frmplates
+    End Function
+
     ''' <summary>Does what click does; the modal window it opens goes to answer, then is closed.</summary>
     Sub WithDialog(click As Action, answer As Action(Of Form))
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}

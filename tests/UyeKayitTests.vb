@@ -4,9 +4,7 @@ Imports Plates
 Public Class UyeKayitTests
 
     Shared Function Open() As frmtbluye
-        Ui.Forms.frmplates.Show()
-        Ui.Forms.frmplates.ÜyeKayıtToolStripMenuItem.PerformClick()
-        Return Ui.Forms.frmtbluye
+        Return Ui.Open(Of frmtbluye)(Ui.Menu.ÜyeKayıtToolStripMenuItem)
     End Function
 
     Shared Sub Fill(f As frmtbluye, ad As String, soyad As String, ucret As String)
