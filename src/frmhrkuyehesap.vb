@@ -15,7 +15,7 @@ Public Class frmhrkuyehesap
             ' Matches names that start with the typed text against "ad soyad" joined by a space,
             ' so "Ali Y" finds "Ali Yılmaz". Single quotes are doubled to keep the string literal
             ' closed.
-            sql = "set dateformat dmy select uye_id,ad,soyad,kursucret from tbl_uye where(ad + ' ' + Soyad) like '" & txtara.Text.Replace("'", "''") & joker & "' "
+            sql = "set dateformat dmy select u.uye_id,ad,soyad,u.kursucret,h.odemedurum from tbl_uye u left join hrk_uyehesap h on h.uye_id=u.uye_id and year(h.odemetarih)=year(getdate()) and month(h.odemetarih)=month(getdate()) where(ad + ' ' + Soyad) like '" & txtara.Text.Replace("'", "''") & joker & "' "
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
         Catch ex As Exception
@@ -25,8 +25,9 @@ Public Class frmhrkuyehesap
     Private Sub dgv_tbl_uye_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) _
         Handles dgv_tbl_uye.CellContentClick
         ' CellContentClick fires for every cell, including the header row at index -1, so only
-        ' clicks on the paid checkbox in a data row go on.
-        If e.RowIndex < 0 OrElse e.ColumnIndex <> dgv_tbl_uye.Columns("odemedurum").Index Then Exit Sub
+        ' clicks on the paid checkbox in a member's row go on. A row begun in the blank entry row
+        ' holds no member, so its uye_id is empty.
+        If e.RowIndex < 0 OrElse e.ColumnIndex <> dgv_tbl_uye.Columns("odemedurum").Index OrElse Convert.ToString(dgv_tbl_uye.Rows(e.RowIndex).Cells("uye_id").Value) = "" Then Exit Sub
         ' A checkbox cell keeps its old value until the edit is committed; without this, the line
         ' below would read the state from before the click.
         dgv_tbl_uye.CommitEdit(DataGridViewDataErrorContexts.Commit)
@@ -83,7 +84,8 @@ Public Class frmhrkuyehesap
 
     Private Sub frmhrkuyehesap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            sql = "SELECT uye_id, ad, soyad, kursucret FROM tbl_uye"
+            ' The paid checkbox shows this month's record, empty where there is none yet.
+            sql = "SELECT u.uye_id, ad, soyad, u.kursucret, h.odemedurum FROM tbl_uye u LEFT JOIN hrk_uyehesap h ON h.uye_id = u.uye_id AND YEAR(h.odemetarih) = YEAR(GETDATE()) AND MONTH(h.odemetarih) = MONTH(GETDATE())"
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
             Dim trCulture As New CultureInfo("tr-TR")

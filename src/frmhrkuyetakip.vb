@@ -12,7 +12,7 @@ Public Class frmhrkuyetakip
             Dim Yjoker As String = "%"
             ' Matches names whose "ad soyad" starts with the typed text, for example "Ali Y" finds
             ' "Ali Yılmaz". Doubling quotes keeps a name with an apostrophe inside the literal.
-            sql = "set dateformat dmy select uye_id,ad,soyad from tbl_uye where(ad + ' ' + Soyad) like '" & txtara.Text.Replace("'", "''") & Yjoker & "' "
+            sql = "set dateformat dmy select u.uye_id,ad,soyad,t.yoklamadurum from tbl_uye u left join hrk_uyetakip t on t.uye_id=u.uye_id and t.gelistarihi=cast(getdate() as date) where(ad + ' ' + Soyad) like '" & txtara.Text.Replace("'", "''") & Yjoker & "' "
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
 
@@ -29,7 +29,8 @@ Public Class frmhrkuyetakip
     End Sub
 
     Private Sub dgv_tbl_uye_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_tbl_uye.CellContentClick
-        If e.RowIndex >= 0 AndAlso e.ColumnIndex = dgv_tbl_uye.Columns("yoklamadurum").Index Then
+        ' A row begun in the grid's blank entry row holds no member, so its uye_id is empty.
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = dgv_tbl_uye.Columns("yoklamadurum").Index AndAlso Convert.ToString(dgv_tbl_uye.Rows(e.RowIndex).Cells("uye_id").Value) <> "" Then
             ' CellContentClick fires before the checkbox edit is committed, so without this the
             ' cell still holds the previous tick state.
             dgv_tbl_uye.CommitEdit(DataGridViewDataErrorContexts.Commit)
@@ -77,7 +78,8 @@ Public Class frmhrkuyetakip
     Private Sub frmhrkuyetakip_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' 1) Üye listesini doldur
         Try
-            sql = "SELECT uye_id, ad, soyad FROM tbl_uye"
+            ' The check box shows today's record, empty where there is none yet.
+            sql = "SELECT u.uye_id, ad, soyad, t.yoklamadurum FROM tbl_uye u LEFT JOIN hrk_uyetakip t ON t.uye_id = u.uye_id AND t.gelistarihi = CAST(GETDATE() AS DATE)"
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
         Catch ex As Exception

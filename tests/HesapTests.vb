@@ -49,6 +49,21 @@ Public Class HesapTests
                    Ui.vtb.islem("delete from hrk_uyehesap")
                    Ui.Tick(f.dgv_tbl_uye, 0, "odemedurum", True)
                    Assert.Equal({ayse & ":1250,50:1"}, ThisMonth())
+
+                   Ui.Click(f.dgv_tbl_uye, f.dgv_tbl_uye.NewRowIndex, "odemedurum")
+                   Assert.Equal({ayse & ":1250,50:1"}, ThisMonth())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ReopeningOrSearchingUyeOdemeShowsWhoPaidThisMonth()
+        Ui.Run(Sub()
+                   Row(Ui.Member("Ali", "Yılmaz"), Date.Today.ToString("dd.MM.yyyy"), 1500, 1)
+                   Row(Ui.Member("Ayşe", "Işık"), Date.Today.AddMonths(-1).ToString("dd.MM.yyyy"), 1500, 1)
+                   Dim f = Ui.Open(Of frmhrkuyehesap)(Ui.Menu.ÜyeHesapToolStripMenuItem)
+                   Assert.Equal({"Ali"}, Ui.Ticked(f.dgv_tbl_uye, "odemedurum"))
+                   f.txtara.Text = "a"
+                   Assert.Equal({"Ali"}, Ui.Ticked(f.dgv_tbl_uye, "odemedurum"))
                End Sub)
     End Sub
 

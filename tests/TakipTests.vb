@@ -46,6 +46,21 @@ Public Class TakipTests
                    Ui.vtb.islem("delete from hrk_uyetakip")
                    Ui.Tick(f.dgv_tbl_uye, 0, "yoklamadurum", True)
                    Assert.Equal({ali & ":1"}, Today())
+
+                   Ui.Click(f.dgv_tbl_uye, f.dgv_tbl_uye.NewRowIndex, "yoklamadurum")
+                   Assert.Equal({ali & ":1"}, Today())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ReopeningOrSearchingShowsWhoCameToday()
+        Ui.Run(Sub()
+                   Row(Ui.Member("Ali", "Yılmaz"), Date.Today.ToString("dd.MM.yyyy"), 1)
+                   Ui.Member("Ayşe", "Işık")
+                   Dim f = OpenTakip()
+                   Assert.Equal({"Ali"}, Ui.Ticked(f.dgv_tbl_uye, "yoklamadurum"))
+                   f.txtara.Text = "a"
+                   Assert.Equal({"Ali"}, Ui.Ticked(f.dgv_tbl_uye, "yoklamadurum"))
                End Sub)
     End Sub
 

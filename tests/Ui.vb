@@ -96,6 +96,20 @@ Module Ui
         Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(grid.Columns(column).Index, row))
     End Sub
 
+    ''' <summary>Clicks the middle of a grid's cell with the mouse.</summary>
+    Sub Click(grid As DataGridView, row As Integer, column As String)
+        Dim cell = grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False)
+        Dim args As New MouseEventArgs(MouseButtons.Left, 1, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)
+        For Each method In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            Raise(grid, method, args)
+        Next
+    End Sub
+
+    ''' <summary>The ad of each row whose check box in column is ticked.</summary>
+    Function Ticked(grid As DataGridView, column As String) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) True.Equals(r.Cells(column).Value)).Select(Function(r) CStr(r.Cells("ad").Value)).ToArray()
+    End Function
+
     ''' <summary>The index of the grid's row whose ad is the one given.</summary>
     Function RowOf(grid As DataGridView, ad As String) As Integer
         Return grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ad").Value) = ad).Index
