@@ -31,59 +31,64 @@ Public Class frmlstuyehesapliste
     End Sub
 
     Private Sub btnara_Click(sender As Object, e As EventArgs) Handles btnara.Click
-        sql = ""
-        Dim ay As Integer
-        ' SelectedIndex is zero based, so Ocak at index 0 becomes month 1. The month clause is
-        ' only added when cmbay.Text is not empty.
-        If cmbay.SelectedIndex = -1 Then
-            ay = Now.Month
-        Else
-            ay = cmbay.SelectedIndex + 1
-        End If
-        Dim cmd As New SqlClient.SqlCommand
-        cmd.Connection = vtb.bag
-        If txt_nva_soyad.Text <> "" Then
-            ' Doubling single quotes keeps names such as O'Neil inside the literal. The trailing %
-            ' makes this a prefix match on "ad soyad", so "Ali Y" finds "Ali Yılmaz".
-            sql = sql & " And (ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & str & "'"
-        End If
-        If msk_dat_odemetarih1.Text <> "  .  ." And msk_dat_odemetarih2.Text = "  .  ." Then
-            sql = sql & " and odemetarih='" & msk_dat_odemetarih1.Text & "' "
-        End If
-        If msk_dat_odemetarih1.Text = "  .  ." And msk_dat_odemetarih2.Text <> "  .  ." Then
-            ' The fixed lower bound 01.01.1900 turns the end date alone into "on or before" that
-            ' date.
-            sql = sql & " and odemetarih  between '01.01.1900' and  '" & msk_dat_odemetarih2.Text & "' "
-        End If
-        If msk_dat_odemetarih1.Text = "  .  ." And msk_dat_odemetarih2.Text = "  .  ." Then
-            sql = sql & "  "
-        End If
-        If msk_dat_odemetarih1.Text <> "  .  ." And msk_dat_odemetarih2.Text <> "  .  ." Then
-            sql = sql & " and odemetarih>='" & msk_dat_odemetarih1.Text & "' and odemetarih<='" & msk_dat_odemetarih2.Text & "'"
-        End If
-        If chkodendi.Checked = True And chkodemedi.Checked = False Then
-            sql = sql & " and odemedurum = 1"
-        ElseIf chkodendi.Checked = False And chkodemedi.Checked = True Then
-            sql = sql & " and  odemedurum = 0"
-        Else
-            sql = sql & ""
-        End If
-        ' The year box is editable. Non-numeric text makes CInt throw, and this handler has no
-        ' Try.
-        If cmbyil.Text <> "" Then
-            sql = sql & " And year(odemetarih)=" & CInt(cmbyil.Text)
-        End If
-        If cmbay.Text <> "" Then
-            sql = sql & " And month(odemetarih)=" & ay
-        End If
+        Try
+            lbluyari.Text = ""
+            sql = ""
+            Dim ay As Integer
+            ' SelectedIndex is zero based, so Ocak at index 0 becomes month 1. The month clause is
+            ' only added when cmbay.Text is not empty.
+            If cmbay.SelectedIndex = -1 Then
+                ay = Now.Month
+            Else
+                ay = cmbay.SelectedIndex + 1
+            End If
+            Dim cmd As New SqlClient.SqlCommand
+            cmd.Connection = vtb.bag
+            If txt_nva_soyad.Text <> "" Then
+                ' Doubling single quotes keeps names such as O'Neil inside the literal. The trailing %
+                ' makes this a prefix match on "ad soyad", so "Ali Y" finds "Ali Yılmaz".
+                sql = sql & " And (ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & str & "'"
+            End If
+            If msk_dat_odemetarih1.Text <> "  .  ." And msk_dat_odemetarih2.Text = "  .  ." Then
+                sql = sql & " and odemetarih='" & msk_dat_odemetarih1.Text & "' "
+            End If
+            If msk_dat_odemetarih1.Text = "  .  ." And msk_dat_odemetarih2.Text <> "  .  ." Then
+                ' The fixed lower bound 01.01.1900 turns the end date alone into "on or before" that
+                ' date.
+                sql = sql & " and odemetarih  between '01.01.1900' and  '" & msk_dat_odemetarih2.Text & "' "
+            End If
+            If msk_dat_odemetarih1.Text = "  .  ." And msk_dat_odemetarih2.Text = "  .  ." Then
+                sql = sql & "  "
+            End If
+            If msk_dat_odemetarih1.Text <> "  .  ." And msk_dat_odemetarih2.Text <> "  .  ." Then
+                sql = sql & " and odemetarih>='" & msk_dat_odemetarih1.Text & "' and odemetarih<='" & msk_dat_odemetarih2.Text & "'"
+            End If
+            If chkodendi.Checked = True And chkodemedi.Checked = False Then
+                sql = sql & " and odemedurum = 1"
+            ElseIf chkodendi.Checked = False And chkodemedi.Checked = True Then
+                sql = sql & " and  odemedurum = 0"
+            Else
+                sql = sql & ""
+            End If
+            ' The year box is editable. Non-numeric text makes CInt throw, and a date the server
+            ' can't read fails the query; either message shows in lbluyari.
+            If cmbyil.Text <> "" Then
+                sql = sql & " And year(odemetarih)=" & CInt(cmbyil.Text)
+            End If
+            If cmbay.Text <> "" Then
+                sql = sql & " And month(odemetarih)=" & ay
+            End If
 
 
-        ' "where 1=1" lets every optional clause above start with "and", including when none were
-        ' added.
-        Dim sqlt As String = "set dateformat dmy select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap where 1=1  " & sql & " order by uyehesap_id desc"
+            ' "where 1=1" lets every optional clause above start with "and", including when none were
+            ' added.
+            Dim sqlt As String = "set dateformat dmy select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap where 1=1  " & sql & " order by uyehesap_id desc"
 
-        dt = vtb.oku_tabloya(sqlt)
-        dgv_tbl_uye.DataSource = dt
+            dt = vtb.oku_tabloya(sqlt)
+            dgv_tbl_uye.DataSource = dt
+        Catch ex As Exception
+            lbluyari.Text = ex.Message
+        End Try
 
     End Sub
 

@@ -26,7 +26,8 @@ Public Class rpaylikhesap
         Dim b = "%"c
         ' Each month column takes the MAX of the cast paid flag over that month's payments. A
         ' single paid row (1) makes the month "ÖDENDİ", while no row at all gives NULL and shows
-        ' "ÖDENMEDİ".
+        ' "ÖDENMEDİ". The year sits in the join, so a member with no payment that year still gets a
+        ' row.
         Dim aylik = "
 SELECT 
     u.uye_id,
@@ -70,14 +71,14 @@ SELECT
         WHEN 1 THEN 'ÖDENDİ' ELSE 'ÖDENMEDİ' END AS Aralik
 
 FROM tbl_uye AS u
-LEFT JOIN hrk_uyehesap AS h ON u.uye_id = h.uye_id "
+LEFT JOIN hrk_uyehesap AS h ON u.uye_id = h.uye_id AND Year(h.odemetarih) = " & yil
 
         If txt_nva_soyad.Text <> "" Then
             ' Quotes in the typed name are doubled so they stay inside the SQL literal. The
             ' trailing % makes it a prefix match on "ad soyad", so "Ali Y" matches "Ali Yılmaz".
-            aylik += " WHERE Year(h.odemetarih) = " & yil & " and (u.ad+' '+u.soyad)  like '" & txt_nva_soyad.Text.Replace("'", "''") & b & "'"
+            aylik += " WHERE (u.ad+' '+u.soyad)  like '" & txt_nva_soyad.Text.Replace("'", "''") & b & "'"
         Else
-            aylik += " WHERE Year(h.odemetarih) = " & yil & ""
+            aylik += ""
         End If
 
 
@@ -96,8 +97,11 @@ LEFT JOIN hrk_uyehesap AS h ON u.uye_id = h.uye_id "
     End Sub
 
     Private Sub txt_nva_soyad_TextChanged(sender As Object, e As EventArgs) Handles txt_nva_soyad.TextChanged
-        ' Every keystroke re-runs the query for the currently selected year.
-        dt = vtb.oku_tabloya(aylikgostersql(Convert.ToInt32(cmbyil.Text)))
+        ' Every keystroke re-runs the query for the currently selected year, or nothing while the
+        ' year box holds no whole number.
+        Dim yil As Integer
+        If Not Integer.TryParse(cmbyil.Text, yil) Then Exit Sub
+        dt = vtb.oku_tabloya(aylikgostersql(yil))
 
         dgv_tbl_uye.DataSource = dt
 

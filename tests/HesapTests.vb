@@ -194,6 +194,20 @@ Public Class HesapTests
                End Sub)
     End Sub
 
+    <Fact>
+    Sub AraWithAYearOrADateItCantReadShowsWhy()
+        Ui.Run(Sub()
+                   Dim f = Ui.Open(Of frmlstuyehesapliste)(Ui.Menu.ÜyeHesapListeToolStripMenuItem)
+                   f.cmbyil.Text = "2o25"
+                   f.btnara.PerformClick()
+                   Assert.Contains("2o25", f.lbluyari.Text)
+                   f.btntemizle.PerformClick()
+                   f.msk_dat_odemetarih1.Text = "31.02.2025"
+                   f.btnara.PerformClick()
+                   Assert.Contains("31.02.2025", f.lbluyari.Text)
+               End Sub)
+    End Sub
+
     ''' <summary>The colour that the grid's CellFormatting gives a cell.</summary>
     Shared Function Colour(grid As DataGridView, row As Integer, column As String) As Color
         Dim args As New DataGridViewCellFormattingEventArgs(grid.Columns(column).Index, row, grid.Rows(row).Cells(column).Value, GetType(String), New DataGridViewCellStyle)
@@ -221,9 +235,13 @@ Public Class HesapTests
                    Assert.Equal({"Ayşe Işık"}, Ui.Names(r.dgv_tbl_uye))
                    r.txt_nva_soyad.Text = ""
                    r.cmbyil.SelectedItem = "2025"
-                   Assert.Equal({"Ali Yılmaz"}, Ui.Names(r.dgv_tbl_uye))
-                   Assert.Equal("ÖDENDİ", r.dgv_tbl_uye.Rows(0).Cells("Mart").Value)
+                   Assert.Equal({"Ali Yılmaz", "Ayşe Işık", "Veli Kaya"}, Ui.Names(r.dgv_tbl_uye))
+                   Assert.Equal({"ÖDENDİ", "ÖDENMEDİ"}, {r.dgv_tbl_uye.Rows(0).Cells("Mart").Value, r.dgv_tbl_uye.Rows(1).Cells("Mart").Value})
                    Assert.Equal("ÖDENMEDİ", r.dgv_tbl_uye.Rows(0).Cells("Nisan").Value)
+
+                   r.cmbyil.Text = ""
+                   r.txt_nva_soyad.Text = "ay"
+                   Assert.Equal(3, Ui.Names(r.dgv_tbl_uye).Length)
                End Sub)
     End Sub
 
