@@ -217,15 +217,16 @@ Public Class frmlstuyehesapliste
             lbluyari.Text = ""
 
 
-            Dim cmd As New SqlClient.SqlCommand()
-            cmd.Connection = vtb.bag
-            cmd.CommandText = "delete from hrk_uyehesap where uyehesap_id=@uyehesap_id"
-            cmd.Parameters.Add("@uyehesap_id", SqlDbType.Int).Value = dgv_tbl_uye.CurrentRow.Cells("uyehesap_id").Value
-            ' ExecuteNonQuery needs an open connection. This handler opens the shared connection
-            ' itself and closes it after the delete.
-            cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Using cmd As New SqlClient.SqlCommand(), baglanti As SqlClient.SqlConnection = vtb.bag
+                cmd.Connection = baglanti
+                cmd.CommandText = "delete from hrk_uyehesap where uyehesap_id=@uyehesap_id"
+                cmd.Parameters.Add("@uyehesap_id", SqlDbType.Int).Value = dgv_tbl_uye.CurrentRow.Cells("uyehesap_id").Value
+                ' ExecuteNonQuery needs an open connection. This handler opens its own connection,
+                ' and Using closes it even when the delete fails.
+                cmd.Connection.Open()
+                cmd.ExecuteNonQuery()
+                cmd.Connection.Close()
+            End Using
             sql = ""
             ' After a delete the grid always returns to the current month, whatever filters were
             ' set.

@@ -151,14 +151,14 @@ Public Class frmlstuyetakipliste
             ' Clears the message from an earlier failed delete.
             lbluyari.Text = ""
 
-            Dim com As New SqlCommand()
-            com.Connection = vtb.bag()
-            com.CommandText = "delete from hrk_uyetakip where uyetakip_id=@uyetakip_id"
-            com.Parameters.Add("@uyetakip_id", SqlDbType.Int).Value = dgv_tbl_uye.CurrentRow.Cells("uyetakip_id").Value
-            com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
-
+            Using com As New SqlCommand(), baglanti As SqlConnection = vtb.bag()
+                com.Connection = baglanti
+                com.CommandText = "delete from hrk_uyetakip where uyetakip_id=@uyetakip_id"
+                com.Parameters.Add("@uyetakip_id", SqlDbType.Int).Value = dgv_tbl_uye.CurrentRow.Cells("uyetakip_id").Value
+                com.Connection.Open()
+                com.ExecuteNonQuery()
+                com.Connection.Close()
+            End Using
 
             ' Reloads today's rows as Load does, so any active filters are dropped.
             sql = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where year(gelistarihi) = " & Now.Year.ToString & " and month(gelistarihi) = " & Now.Month.ToString & " and day(gelistarihi) = " & Now.Day.ToString & " order by uyetakip_id desc"

@@ -23,35 +23,39 @@ Public Class veritabani
     End Function
     Public Function oku_tabloya(ByVal komut As String) As DataTable
         Dim tbl As New DataTable
-        Dim baglanti As SqlConnection = bag()
-        Dim adapter As New SqlDataAdapter(komut, baglanti)
+        Using baglanti As SqlConnection = bag()
+            Dim adapter As New SqlDataAdapter(komut, baglanti)
 
-        baglanti.Open()
-        adapter.Fill(tbl)
-        baglanti.Close()
+            baglanti.Open()
+            adapter.Fill(tbl)
+            baglanti.Close()
+        End Using
         Return tbl
     End Function
     Public Function oku_tabloya1(ByVal komut As String) As DataTable
         Dim tbl As New DataTable
-        Dim baglanti1 As SqlConnection = bag1()
-        Dim adapter As New SqlDataAdapter(komut, baglanti1)
+        Using baglanti1 As SqlConnection = bag1()
+            Dim adapter As New SqlDataAdapter(komut, baglanti1)
 
-        baglanti1.Open()
-        adapter.Fill(tbl)
-        baglanti1.Close()
+            baglanti1.Open()
+            adapter.Fill(tbl)
+            baglanti1.Close()
+        End Using
         Return tbl
     End Function
     ''' <summary>
     ''' Returns the command text it ran, not the affected row count.
     ''' </summary>
     Public Function islem(ByVal komut As String) As String
-        Dim baglanti As SqlConnection = bag()
-        baglanti.Open()
-        Dim command As New SqlCommand(komut, baglanti)
-        command.ExecuteNonQuery()
-        baglanti.Close()
-        baglanti.Dispose()
-        command.Dispose()
+        Using baglanti As SqlConnection = bag()
+            baglanti.Open()
+            Using command As New SqlCommand(komut, baglanti)
+                command.ExecuteNonQuery()
+                baglanti.Close()
+                baglanti.Dispose()
+                command.Dispose()
+            End Using
+        End Using
 
         Return komut
     End Function
