@@ -19,47 +19,53 @@ Public Class frmlstuyetakipliste
     End Sub
 
     Private Sub btnara_Click(sender As Object, e As EventArgs) Handles btnara.Click
-        sql = ""
-        If txt_nva_soyad.Text <> "" Then
-            ' Quotes are doubled so a name with an apostrophe stays inside the literal. The
-            ' trailing % makes this a prefix match on "ad soyad", e.g. "Ali Y" matches "Ali
-            ' Yılmaz".
-            sql = sql & " and (ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & str & "'"
-        End If
-        '*****************************************
-        If msk_dat_gelistarihi1.Text <> "  .  ." And msk_dat_gelistarihi2.Text = "  .  ." Then
-            ' "  .  ." is the text of an unfilled mask when the date separator shows as '.'. Only
-            ' a start date matches that exact day.
-            sql = sql & " and gelistarihi='" & msk_dat_gelistarihi1.Text & "' "
-        End If
-        If msk_dat_gelistarihi1.Text = "  .  ." And msk_dat_gelistarihi2.Text <> "  .  ." Then
-            ' With only an end date, 01.01.1900 under dmy serves as an open lower bound.
-            sql = sql & " and gelistarihi  between '01.01.1900' and  '" & msk_dat_gelistarihi2.Text & "' "
-        End If
-        If msk_dat_gelistarihi1.Text = "  .  ." And msk_dat_gelistarihi2.Text = "  .  ." Then
-            sql = sql & " and 1=1 "
-        End If
+        Try
+            lbluyari.Text = ""
+            sql = ""
+            If txt_nva_soyad.Text <> "" Then
+                ' Quotes are doubled so a name with an apostrophe stays inside the literal. The
+                ' trailing % makes this a prefix match on "ad soyad", e.g. "Ali Y" matches "Ali
+                ' Yılmaz".
+                sql = sql & " and (ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & str & "'"
+            End If
+            '*****************************************
+            If msk_dat_gelistarihi1.Text <> "  .  ." And msk_dat_gelistarihi2.Text = "  .  ." Then
+                ' "  .  ." is the text of an unfilled mask when the date separator shows as '.'. Only
+                ' a start date matches that exact day.
+                sql = sql & " and gelistarihi='" & msk_dat_gelistarihi1.Text & "' "
+            End If
+            If msk_dat_gelistarihi1.Text = "  .  ." And msk_dat_gelistarihi2.Text <> "  .  ." Then
+                ' With only an end date, 01.01.1900 under dmy serves as an open lower bound.
+                sql = sql & " and gelistarihi  between '01.01.1900' and  '" & msk_dat_gelistarihi2.Text & "' "
+            End If
+            If msk_dat_gelistarihi1.Text = "  .  ." And msk_dat_gelistarihi2.Text = "  .  ." Then
+                sql = sql & " and 1=1 "
+            End If
 
-        If msk_dat_gelistarihi1.Text <> "  .  ." And msk_dat_gelistarihi2.Text <> "  .  ." Then
-            ' Both ends are inclusive.
-            sql = sql & " and gelistarihi>='" & msk_dat_gelistarihi1.Text & "' and gelistarihi<='" & msk_dat_gelistarihi2.Text & "'"
-        End If
-        '*****************************************
-        If chkgeldi.Checked = True And chkgelmedi.Checked = False Then
-            ' Only one box ticked filters. Both or neither ticked means no attendance filter.
-            sql = sql & " and yoklamadurum = 1"
-        ElseIf chkgeldi.Checked = False And chkgelmedi.Checked = True Then
-            sql = sql & " and  yoklamadurum = 0"
-        Else
-            ' sql is never Nothing here, so it stays unchanged.
-            sql = If(sql, "")
-        End If
+            If msk_dat_gelistarihi1.Text <> "  .  ." And msk_dat_gelistarihi2.Text <> "  .  ." Then
+                ' Both ends are inclusive.
+                sql = sql & " and gelistarihi>='" & msk_dat_gelistarihi1.Text & "' and gelistarihi<='" & msk_dat_gelistarihi2.Text & "'"
+            End If
+            '*****************************************
+            If chkgeldi.Checked = True And chkgelmedi.Checked = False Then
+                ' Only one box ticked filters. Both or neither ticked means no attendance filter.
+                sql = sql & " and yoklamadurum = 1"
+            ElseIf chkgeldi.Checked = False And chkgelmedi.Checked = True Then
+                sql = sql & " and  yoklamadurum = 0"
+            Else
+                ' sql is never Nothing here, so it stays unchanged.
+                sql = If(sql, "")
+            End If
 
 
-        ' "where 1=1" lets every filter piece start with " and", whatever combination is present.
-        Dim sql2 As String = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where 1=1  " & sql & " order by uyetakip_id desc"
-        dt = vtb.oku_tabloya(sql2)
-        dgv_tbl_uye.DataSource = dt
+            ' "where 1=1" lets every filter piece start with " and", whatever combination is present.
+            Dim sql2 As String = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where 1=1  " & sql & " order by uyetakip_id desc"
+            dt = vtb.oku_tabloya(sql2)
+            dgv_tbl_uye.DataSource = dt
+        Catch ex As Exception
+            ' A date the server can't read, such as 31.02.2025, fails the query.
+            lbluyari.Text = ex.Message
+        End Try
     End Sub
 
     ''' <summary>

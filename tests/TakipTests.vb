@@ -181,6 +181,16 @@ Public Class TakipTests
     End Sub
 
     <Fact>
+    Sub AraWithADateItCantReadShowsWhy()
+        Ui.Run(Sub()
+                   Dim f = OpenListe()
+                   f.msk_dat_gelistarihi1.Text = "31.02.2025"
+                   f.btnara.PerformClick()
+                   Assert.Contains("31.02.2025", f.lbluyari.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub SilWithNoRowShowsItsMessage()
         Ui.Run(Sub()
                    Dim f = OpenListe()
