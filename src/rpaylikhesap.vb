@@ -77,8 +77,6 @@ LEFT JOIN hrk_uyehesap AS h ON u.uye_id = h.uye_id AND Year(h.odemetarih) = " & 
             ' Quotes in the typed name are doubled so they stay inside the SQL literal. The
             ' trailing % makes it a prefix match on "ad soyad", so "Ali Y" matches "Ali Yılmaz".
             aylik += " WHERE (u.ad+' '+u.soyad)  like '" & txt_nva_soyad.Text.Replace("'", "''") & b & "'"
-        Else
-            aylik += ""
         End If
 
 

@@ -52,8 +52,6 @@ Public Class veritabani
             Using command As New SqlCommand(komut, baglanti)
                 command.ExecuteNonQuery()
                 baglanti.Close()
-                baglanti.Dispose()
-                command.Dispose()
             End Using
         End Using
 
