@@ -10,7 +10,7 @@ Public Class frmlstuyehesapliste
     ''' </summary>
     Dim str As Char = "%"
     Dim filtre As String = ""
-    Private Sub frmlstuyetakipliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmlstuyehesapliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         sql = ""
         ' The first view shows the current year and month, newest record first.
         sql = " select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap " _
@@ -97,7 +97,7 @@ Public Class frmlstuyehesapliste
     ''' This query keeps only the paid/unpaid condition and drops the other filters. Both boxes
     ''' checked or both unchecked show every record.
     ''' </summary>
-    Private Sub chkyoklamadurum_CheckedChanged(sender As Object, e As EventArgs) Handles chkodendi.CheckedChanged
+    Private Sub chkodendi_CheckedChanged(sender As Object, e As EventArgs) Handles chkodendi.CheckedChanged
         Try
             If chkodendi.Checked = True And chkodemedi.Checked = False Then
                 filtre = "WHERE odemedurum = 1"
@@ -116,7 +116,7 @@ Public Class frmlstuyehesapliste
         End Try
     End Sub
 
-    Private Sub chkgelmedi_CheckedChanged(sender As Object, e As EventArgs) Handles chkodemedi.CheckedChanged
+    Private Sub chkodemedi_CheckedChanged(sender As Object, e As EventArgs) Handles chkodemedi.CheckedChanged
         Try
 
 
@@ -243,7 +243,7 @@ Public Class frmlstuyehesapliste
 
     End Sub
 
-    Private Sub msk_dat_gelistarihi1_TextChanged(sender As Object, e As EventArgs) Handles msk_dat_odemetarih1.TextChanged
+    Private Sub msk_dat_odemetarih1_TextChanged(sender As Object, e As EventArgs) Handles msk_dat_odemetarih1.TextChanged
         Try
             sql = ""
             ' There are four cases. Start date only matches that exact day, end date only is open
@@ -271,7 +271,7 @@ Public Class frmlstuyehesapliste
         End Try
     End Sub
 
-    Private Sub msk_dat_gelistarihi2_TextChanged(sender As Object, e As EventArgs) Handles msk_dat_odemetarih2.TextChanged
+    Private Sub msk_dat_odemetarih2_TextChanged(sender As Object, e As EventArgs) Handles msk_dat_odemetarih2.TextChanged
         Try
             sql = ""
             If msk_dat_odemetarih1.Text <> "  .  ." And msk_dat_odemetarih2.Text = "  .  ." Then

@@ -72,7 +72,7 @@ Public Class frmlstuyetakipliste
     ''' This lists by attendance alone and drops the name and date filters. Any exception is ignored
     ''' and the grid keeps its rows.
     ''' </summary>
-    Private Sub chkyoklamadurum_CheckedChanged(sender As Object, e As EventArgs) Handles chkgeldi.CheckedChanged 'Geldileri listeler
+    Private Sub chkgeldi_CheckedChanged(sender As Object, e As EventArgs) Handles chkgeldi.CheckedChanged 'Geldileri listeler
         Try
 
             If chkgeldi.Checked = True And chkgelmedi.Checked = False Then
