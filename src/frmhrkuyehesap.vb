@@ -35,8 +35,8 @@ Public Class frmhrkuyehesap
         Dim uyeID As Integer = CInt(dgv_tbl_uye.Rows(e.RowIndex).Cells("uye_id").Value)
         Dim durum As Integer = If(CBool(dgv_tbl_uye.Rows(e.RowIndex).Cells("odemedurum").Value), 1, 0)
         Dim bugun As Date = Date.Today
-        Dim buay As Integer = bugun.Year
-        Dim buaay As Integer = bugun.Month
+        Dim yil As Integer = bugun.Year
+        Dim ay As Integer = bugun.Month
         Dim kursucreti As Decimal = CDec(dgv_tbl_uye.Rows(e.RowIndex).Cells("kursucret").Value)
 
         Using baglanti As SqlConnection = vtb.bag()
@@ -47,15 +47,15 @@ Public Class frmhrkuyehesap
                     WHERE uye_id=@id AND YEAR(odemetarih)=@year AND MONTH(odemetarih)=@month
                 ", baglanti)
                 guncelle.Parameters.Add("@id", SqlDbType.Int).Value = uyeID
-                guncelle.Parameters.Add("@year", SqlDbType.Int).Value = buay
-                guncelle.Parameters.Add("@month", SqlDbType.Int).Value = buaay
+                guncelle.Parameters.Add("@year", SqlDbType.Int).Value = yil
+                guncelle.Parameters.Add("@month", SqlDbType.Int).Value = ay
                 guncelle.Parameters.Add("@durum", SqlDbType.Int).Value = durum
 
                 baglanti.Open()
                 ' The number of rows updated tells whether this member already has a record for
                 ' the current month; zero means one must be inserted.
-                Dim efect As Integer = guncelle.ExecuteNonQuery() 'kayıt var mı baktığım değer hangi satır eşitlemesi yaptığına göre verir
-                If efect = 0 Then
+                Dim satirEtkilenen As Integer = guncelle.ExecuteNonQuery() 'kayıt var mı baktığım değer hangi satır eşitlemesi yaptığına göre verir
+                If satirEtkilenen = 0 Then
 
                     'Güncelleme yapılmadıysa (kayıt yoksa) INSERT
                     Using ekle As New SqlCommand("
@@ -117,8 +117,8 @@ Public Class frmhrkuyehesap
             Dim uyeID As Integer = CInt(row.Cells("uye_id").Value)
             Dim kursUcreti As Decimal = CDec(row.Cells("kursucret").Value)
 
-            Using baglanti As SqlClient.SqlConnection = vtb.bag()
-                Using komut As New SqlClient.SqlCommand("
+            Using baglanti As SqlConnection = vtb.bag()
+                Using komut As New SqlCommand("
                         IF NOT EXISTS (
                             SELECT 1 FROM hrk_uyehesap
                             WHERE uye_id=@id AND YEAR(odemetarih)=@year AND MONTH(odemetarih)=@month
