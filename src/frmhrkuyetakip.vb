@@ -9,10 +9,10 @@ Public Class frmhrkuyetakip
     Private Sub txtara_TextChanged(sender As Object, e As EventArgs) Handles txtara.TextChanged
         Try
             sql = ""
-            Dim Yjoker As String = "%"
+            Dim joker As String = "%"
             ' Matches names whose "ad soyad" starts with the typed text, for example "Ali Y" finds
             ' "Ali Yılmaz". Doubling quotes keeps a name with an apostrophe inside the literal.
-            sql = "set dateformat dmy select u.uye_id,ad,soyad,t.yoklamadurum from tbl_uye u left join hrk_uyetakip t on t.uye_id=u.uye_id and t.gelistarihi=cast(getdate() as date) where(ad + ' ' + Soyad) like '" & txtara.Text.Replace("'", "''") & Yjoker & "' "
+            sql = "set dateformat dmy select u.uye_id,ad,soyad,t.yoklamadurum from tbl_uye u left join hrk_uyetakip t on t.uye_id=u.uye_id and t.gelistarihi=cast(getdate() as date) where(ad + ' ' + Soyad) like '" & txtara.Text.Replace("'", "''") & joker & "' "
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
 

@@ -8,7 +8,7 @@ Public Class frmlstuyehesapliste
     ''' <summary>
     ''' % is the LIKE wildcard appended to the name text.
     ''' </summary>
-    Dim str As Char = "%"
+    Dim joker As Char = "%"c
     Dim filtre As String = ""
     Private Sub frmlstuyehesapliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         sql = ""
@@ -47,7 +47,7 @@ Public Class frmlstuyehesapliste
             If txt_nva_soyad.Text <> "" Then
                 ' Doubling single quotes keeps names such as O'Neil inside the literal. The trailing %
                 ' makes this a prefix match on "ad soyad", so "Ali Y" finds "Ali Yılmaz".
-                sql = sql & " And (ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & str & "'"
+                sql = sql & " And (ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & joker & "'"
             End If
             If msk_dat_odemetarih1.Text <> "  .  ." And msk_dat_odemetarih2.Text = "  .  ." Then
                 sql = sql & " and odemetarih='" & msk_dat_odemetarih1.Text & "' "
@@ -145,7 +145,7 @@ Public Class frmlstuyehesapliste
     Private Sub txt_nva_soyad_TextChanged(sender As Object, e As EventArgs) Handles txt_nva_soyad.TextChanged
         Try
             sql = ""
-            sql = "select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap where(ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & str & "'  order by uyehesap_id desc"
+            sql = "select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap where(ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & joker & "'  order by uyehesap_id desc"
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
         Catch ex As Exception

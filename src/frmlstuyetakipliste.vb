@@ -7,7 +7,7 @@ Public Class frmlstuyetakipliste
     Dim vtb As New veritabani
     Dim dt, dt2 As DataTable
     Dim sql As String
-    Dim str As Char = "%"c
+    Dim joker As Char = "%"c
     Dim filtre As String = ""
 
     Private Sub frmlstuyetakipliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -26,7 +26,7 @@ Public Class frmlstuyetakipliste
                 ' Quotes are doubled so a name with an apostrophe stays inside the literal. The
                 ' trailing % makes this a prefix match on "ad soyad", e.g. "Ali Y" matches "Ali
                 ' Yılmaz".
-                sql = sql & " and (ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & str & "'"
+                sql = sql & " and (ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & joker & "'"
             End If
             '*****************************************
             If msk_dat_gelistarihi1.Text <> "  .  ." And msk_dat_gelistarihi2.Text = "  .  ." Then
@@ -118,7 +118,7 @@ Public Class frmlstuyetakipliste
         Try
             sql = ""
 
-            sql = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where(ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & str & "' "
+            sql = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where(ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & joker & "' "
 
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt

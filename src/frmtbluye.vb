@@ -171,17 +171,17 @@ Public Class frmtbluye
             uyeid = dgv_tbl_uye.CurrentRow.Cells("uye_id").Value
             'Sorgula
             'Önce uyenin üyelik bilgilerinde kullanılıp kullanılmadığı kontrol edilir
-            sql = "set dateformat dmy select uye_id from tbl_uye where uye_id=" & uyeid.ToString() & ""
+            sql = "set dateformat dmy select uye_id from tbl_uye where uye_id=" & uyeid.ToString()
             Dim dt2 As DataTable = vtb.oku_tabloya(sql)
 
-            'Ödeme Takibinde kullanılma kontrol
-            Dim su As String = "set dateformat dmy select uye_id from hrk_uyetakip  where uye_id=" & uyeid.ToString() & ""
-            dt2 = vtb.oku_tabloya(su)
-
             'Ders Takipte kullanılmış mı
+            Dim takipsorgu As String = "set dateformat dmy select uye_id from hrk_uyetakip  where uye_id=" & uyeid.ToString()
+            dt2 = vtb.oku_tabloya(takipsorgu)
+
+            'Ödeme Takibinde kullanılma kontrol
             Dim dt3 As DataTable
-            Dim sur As String = "set dateformat dmy select uye_id from hrk_uyehesap where uye_id=" & uyeid.ToString() & ""
-            dt3 = vtb.oku_tabloya(sur)
+            Dim hesapsorgu As String = "set dateformat dmy select uye_id from hrk_uyehesap where uye_id=" & uyeid.ToString()
+            dt3 = vtb.oku_tabloya(hesapsorgu)
 
             ' Tracking is checked before payments, so when both have rows only the tracking
             ' message is shown.
@@ -290,11 +290,11 @@ Public Class frmtbluye
     Private Sub txtara_TextChanged(sender As Object, e As EventArgs) Handles txtara.TextChanged
         Try
             sql = ""
-            Dim sa As String = "%"
+            Dim joker As String = "%"
             ' This is a prefix match on "ad soyad" that runs on every keystroke; for example, "Ali
             ' Y" finds "Ali Yılmaz". Quotes are doubled, but "%" and "_" typed by the user still
             ' act as wildcards. Empty text lists every row.
-            sql = "set dateformat dmy select * from tbl_uye where(ad + ' ' + Soyad) like '" & txtara.Text.Replace("'", "''") & sa & "' "
+            sql = "set dateformat dmy select * from tbl_uye where(ad + ' ' + Soyad) like '" & txtara.Text.Replace("'", "''") & joker & "' "
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
         Catch ex As Exception
@@ -304,7 +304,7 @@ Public Class frmtbluye
 
     'Tabloda Tıklayınca Üyeyi Getirir
     Private Sub dgv_tbl_uye_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_tbl_uye.CellClick
-        Dim sau As String
+        Dim sorgu As String
         Dim ID As Integer
 
         Try
@@ -312,9 +312,9 @@ Public Class frmtbluye
             If Not (dgv_tbl_uye.CurrentRow.Cells("uye_id").Value Is Nothing Or IsDBNull(dgv_tbl_uye.CurrentRow.Cells("uye_id").Value)) Then
                 ID = dgv_tbl_uye.CurrentRow.Cells("uye_id").Value
 
-                sau = "set dateformat dmy select * from tbl_uye where uye_id=" & ID
+                sorgu = "set dateformat dmy select * from tbl_uye where uye_id=" & ID
 
-                dt = vtb.oku_tabloya(sau)
+                dt = vtb.oku_tabloya(sorgu)
                 ' If the member is no longer in the table, Rows(0) throws and the message goes to
                 ' lbluyari.
                 dr = dt.Rows(0)

@@ -23,7 +23,7 @@ Public Class rpaylikhesap
     End Sub
 
     Function aylikgostersql(yil As Integer)
-        Dim b = "%"c
+        Dim joker = "%"c
         ' Each month column takes the MAX of the cast paid flag over that month's payments. A
         ' single paid row (1) makes the month "ÖDENDİ", while no row at all gives NULL and shows
         ' "ÖDENMEDİ". The year sits in the join, so a member with no payment that year still gets a
@@ -76,7 +76,7 @@ LEFT JOIN hrk_uyehesap AS h ON u.uye_id = h.uye_id AND Year(h.odemetarih) = " & 
         If txt_nva_soyad.Text <> "" Then
             ' Quotes in the typed name are doubled so they stay inside the SQL literal. The
             ' trailing % makes it a prefix match on "ad soyad", so "Ali Y" matches "Ali Yılmaz".
-            aylik += " WHERE (u.ad+' '+u.soyad)  like '" & txt_nva_soyad.Text.Replace("'", "''") & b & "'"
+            aylik += " WHERE (u.ad+' '+u.soyad)  like '" & txt_nva_soyad.Text.Replace("'", "''") & joker & "'"
         End If
 
 
@@ -107,11 +107,11 @@ LEFT JOIN hrk_uyehesap AS h ON u.uye_id = h.uye_id AND Year(h.odemetarih) = " & 
     End Sub
 
     Private Sub rpaylikhesap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim b As Integer
+        Dim yil As Integer
 
-        b = Now.Year.ToString
+        yil = Now.Year
         cmbyil.SelectedText = Now.Year.ToString
-        dt = vtb.oku_tabloya(aylikgostersql(b))
+        dt = vtb.oku_tabloya(aylikgostersql(yil))
         dgv_tbl_uye.DataSource = dt
 
 

@@ -87,7 +87,7 @@ WHERE YEAR(odemetarih)=" & yil
 
 
     Private Sub rpayliktoplam_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim yil As Integer = Now.Year.ToString
+        Dim yil As Integer = Now.Year
         cmbyil.SelectedText = Now.Year.ToString
 
         dt = vtb.oku_tabloya(aylikgostersql(yil))
