@@ -10,7 +10,6 @@ Public Class frmhrkuyehesap
     Dim sql As String
     Private Sub txtara_TextChanged(sender As Object, e As EventArgs) Handles txtara.TextChanged
         Try
-            sql = ""
             Dim joker As String = "%"
             ' Matches names that start with the typed text against "ad soyad" joined by a space,
             ' so "Ali Y" finds "Ali Yılmaz". Single quotes are doubled to keep the string literal

@@ -8,7 +8,6 @@ Public Class frmhrkuyetakip
     Dim sql As String
     Private Sub txtara_TextChanged(sender As Object, e As EventArgs) Handles txtara.TextChanged
         Try
-            sql = ""
             Dim joker As String = "%"
             ' Matches names whose "ad soyad" starts with the typed text, for example "Ali Y" finds
             ' "Ali Yılmaz". Doubling quotes keeps a name with an apostrophe inside the literal.

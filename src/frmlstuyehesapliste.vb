@@ -11,7 +11,6 @@ Public Class frmlstuyehesapliste
     Dim joker As Char = "%"c
     Dim filtre As String = ""
     Private Sub frmlstuyehesapliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        sql = ""
         ' The first view shows the current year and month, newest record first.
         sql = " select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap " _
               & " where year(odemetarih)=" & Now.Year.ToString & " and month(odemetarih)=" & Now.Month.ToString _
@@ -57,9 +56,6 @@ Public Class frmlstuyehesapliste
                 ' date.
                 sql = sql & " and odemetarih  between '01.01.1900' and  '" & msk_dat_odemetarih2.Text & "' "
             End If
-            If msk_dat_odemetarih1.Text = "  .  ." And msk_dat_odemetarih2.Text = "  .  ." Then
-                sql = sql & "  "
-            End If
             If msk_dat_odemetarih1.Text <> "  .  ." And msk_dat_odemetarih2.Text <> "  .  ." Then
                 sql = sql & " and odemetarih>='" & msk_dat_odemetarih1.Text & "' and odemetarih<='" & msk_dat_odemetarih2.Text & "'"
             End If
@@ -67,8 +63,6 @@ Public Class frmlstuyehesapliste
                 sql = sql & " and odemedurum = 1"
             ElseIf chkodendi.Checked = False And chkodemedi.Checked = True Then
                 sql = sql & " and  odemedurum = 0"
-            Else
-                sql = sql & ""
             End If
             ' The year box is editable. Non-numeric text makes CInt throw, and a date the server
             ' can't read fails the query; either message shows in lbluyari.
@@ -144,7 +138,6 @@ Public Class frmlstuyehesapliste
     ''' </summary>
     Private Sub txt_nva_soyad_TextChanged(sender As Object, e As EventArgs) Handles txt_nva_soyad.TextChanged
         Try
-            sql = ""
             sql = "select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap where(ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & joker & "'  order by uyehesap_id desc"
             dt = vtb.oku_tabloya(sql)
             dgv_tbl_uye.DataSource = dt
@@ -227,7 +220,6 @@ Public Class frmlstuyehesapliste
                 cmd.ExecuteNonQuery()
                 cmd.Connection.Close()
             End Using
-            sql = ""
             ' After a delete the grid always returns to the current month, whatever filters were
             ' set.
             sql = " select uyehesap_id,uye_id,ad,soyad,telefon,odemetarih,kursucret,odemedurum from view_uyehesap " _

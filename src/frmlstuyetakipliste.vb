@@ -52,9 +52,6 @@ Public Class frmlstuyetakipliste
                 sql = sql & " and yoklamadurum = 1"
             ElseIf chkgeldi.Checked = False And chkgelmedi.Checked = True Then
                 sql = sql & " and  yoklamadurum = 0"
-            Else
-                ' sql is never Nothing here, so it stays unchanged.
-                sql = If(sql, "")
             End If
 
 
@@ -116,8 +113,6 @@ Public Class frmlstuyetakipliste
     ''' </summary>
     Private Sub txt_nva_soyad_TextChanged(sender As Object, e As EventArgs) Handles txt_nva_soyad.TextChanged
         Try
-            sql = ""
-
             sql = "set dateformat dmy select uyetakip_id,uye_id,ad,soyad,telefon,kayittarihi,gelistarihi,yoklamadurum from view_uyetakip where(ad + ' ' + Soyad) like '" & txt_nva_soyad.Text.Replace("'", "''") & joker & "' "
 
             dt = vtb.oku_tabloya(sql)

@@ -40,8 +40,6 @@ Public Class frmtbluye
         lbluyari.Text = ""
 
         Dim sonuc
-        Dim isvalid As Boolean = False
-        Dim message As String = ""
 
         If txt_nva_ad.Text = "" Then
             MessageBox.Show("Adı giriniz")
@@ -64,8 +62,7 @@ Public Class frmtbluye
             MessageBox.Show("Kurs Ücretini giriniz")
 
         ElseIf msk_dat_dogumtarihi.Text <> "  .  ." And msk_dat_kayittarihi.Text <> "  .  ." And msk_dat_odemetarihi.Text <> "  .  ." Then
-            isvalid = True
-            sonuc = isvalid
+            sonuc = True
 
         End If
 
@@ -289,7 +286,6 @@ Public Class frmtbluye
 
     Private Sub txtara_TextChanged(sender As Object, e As EventArgs) Handles txtara.TextChanged
         Try
-            sql = ""
             Dim joker As String = "%"
             ' This is a prefix match on "ad soyad" that runs on every keystroke; for example, "Ali
             ' Y" finds "Ali Yılmaz". Quotes are doubled, but "%" and "_" typed by the user still
@@ -338,7 +334,7 @@ Public Class frmtbluye
             End If
 
         Catch ex As Exception
-            lbluyari.Text = ex.Message.ToString
+            lbluyari.Text = ex.Message
 
         End Try
     End Sub
