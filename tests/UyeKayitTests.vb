@@ -163,7 +163,7 @@ Public Class UyeKayitTests
                                                New Control() {f.txt_nva_email, f.msk_dat_kayittarihi}, New Control() {f.txt_mny_kursucret, f.txt_nva_adres},
                                                New Control() {f.txt_nva_adres, f.btnkaydet}}
                    For Each pair In pairs
-                       Ui.Raise(pair(0), "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                       Ui.Raise(pair(0), "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
                        Assert.Same(pair(1), f.ActiveControl)
                    Next
                End Sub)
